@@ -47,21 +47,21 @@ Public Class Form1
 
         LabelContribute.ForeColor = Color.FromArgb(red, green, blue)
         'Set LabelContribute, LinkLabelContribute Left
-        LabelContribute.Left = Int((Me.Width * 0 + 393 - (LabelContribute.Width + LinkLabelContribute.Width)) / 2) - 4
+        LabelContribute.Left = Int((393 - (LabelContribute.Width + LinkLabelContribute.Width)) / 2) - 4
         LinkLabelContribute.Left = LabelContribute.Left + LabelContribute.Width
         'Set LabelAutoRun, LinkLabelAutoRun Left
-        LabelAutoRunNo.Left = Int((Me.Width * 0 + 393 - (LabelAutoRunNo.Width + LinkLabelAutoRunNo.Width)) / 2) - 4
+        LabelAutoRunNo.Left = Int((393 - (LabelAutoRunNo.Width + LinkLabelAutoRunNo.Width)) / 2) - 4
         LinkLabelAutoRunNo.Left = LabelAutoRunNo.Left + LabelAutoRunNo.Width
         'Set LabelUpgrade, LinkLabelUpgrade Left
-        LabelUpgrade.Left = Int((Me.Width * 0 + 393 - (LabelUpgrade.Width + LinkLabelUpgrade.Width)) / 2) - 4
+        LabelUpgrade.Left = Int((393 - (LabelUpgrade.Width + LinkLabelUpgrade.Width)) / 2) - 4
         LinkLabelUpgrade.Left = LabelUpgrade.Left + LabelUpgrade.Width
         'Set LabelAutoRunYes, LinkLabelAutoRunYes Left
-        LabelAutoRunYes.Left = Int((Me.Width * 0 + 393 - (LabelAutoRunYes.Width + LinkLabelAutoRunYes.Width)) / 2) - 4
+        LabelAutoRunYes.Left = Int((393 - (LabelAutoRunYes.Width + LinkLabelAutoRunYes.Width)) / 2) - 4
         LinkLabelAutoRunYes.Left = LabelAutoRunYes.Left + LabelAutoRunYes.Width
         'Set LinkLabelHomePage Left
-        LinkLabelHomePage.Left = Int((Me.Width * 0 + 393 - LinkLabelHomePage.Width) / 2) - 4
+        LinkLabelHomePage.Left = Int((393 - LinkLabelHomePage.Width) / 2) - 4
         'Set LabelProductKey, TextBoxProductKey, ButtonProductKey Left
-        LabelProductKey.Left = Int((Me.Width * 0 + 393 - (LabelProductKey.Width + TextBoxProductKey.Width + ButtonProductKey.Width + 4)) / 2) - 4
+        LabelProductKey.Left = Int((393 - (LabelProductKey.Width + TextBoxProductKey.Width + ButtonProductKey.Width + 4)) / 2) - 4
         TextBoxProductKey.Left = LabelProductKey.Left + LabelProductKey.Width
         ButtonProductKey.Left = TextBoxProductKey.Left + TextBoxProductKey.Width + 4
         'Set Refresh
