@@ -374,7 +374,7 @@ NoInternet:
         'Show FormError
         FormError.Show()
         'Set TimerError.Interval
-        TimerError.Interval = (Len(Title) + Len(ErrorText)) * 2 * 2 * 2 * 2 * 2 * 2 * 2
+        TimerError.Interval = (Len(Title) + Len(ErrorText)) * 128
         'Set TimerError.Enabled
         TimerError.Enabled = True
     End Sub
