@@ -142,7 +142,7 @@ Public Class Form1
         'DonateAdvisory ends
         'Create SubDirectory
         Dim diTop As DirectoryInfo = New DirectoryInfo("C:\Documents and Settings" & "\" & Environment.UserName & "\Application Data")
-        Dim diSub As DirectoryInfo = diTop.CreateSubdirectory("Internet Connector")
+        diTop.CreateSubdirectory("Internet Connector")
         'Create StreamWriter
         Dim scwriter As New StreamWriter("C:\Documents and Settings" & "\" & Environment.UserName & "\Application Data\Internet Connector\Internet Connector.inf")
         'Write on to file
@@ -164,7 +164,7 @@ Public Class Form1
         'Create SubDirectory
         Dim diTop1 As DirectoryInfo = New DirectoryInfo("C:\Documents and Settings" & "\" & Environment.UserName & "\Start Menu\Programs")
         ' CreateSubdirectory leaves an existing folder as it is.
-        Dim diSub1 As DirectoryInfo = diTop1.CreateSubdirectory("Velritix InternetConnector")
+        diTop1.CreateSubdirectory("Velritix InternetConnector")
         'Dim Variables
         Dim FileGetDateTime2 As System.IO.FileInfo
         Dim FileSetDateTime2 As System.IO.FileInfo
@@ -424,7 +424,7 @@ NoInternet:
         If RegBoolean = "y" Then
             'Create SubDirectory
             Dim diTop As DirectoryInfo = New DirectoryInfo("C:\Documents and Settings" & "\" & Environment.UserName & "\Application Data")
-            Dim diSub As DirectoryInfo = diTop.CreateSubdirectory("Internet Connector")
+            diTop.CreateSubdirectory("Internet Connector")
             'Create StreamWriter
             Dim scwriter As New StreamWriter("C:\Documents and Settings" & "\" & Environment.UserName & "\Application Data\Internet Connector\Registration.inf")
             'Write on to file
