@@ -168,20 +168,17 @@ Public Class Form1
         'Dim Variables
         Dim FileGetDateTime2 As System.IO.FileInfo
         Dim FileSetDateTime2 As System.IO.FileInfo
-        Dim fileVelritix_InternetConnector2 As String = _
-            My.Application.Info.DirectoryPath & "\" & "Internet Connector 1.0" & _
-            ".exe"
         Dim fileStartup2 As String = _
             "C:\Documents and Settings" & "\" & Environment.UserName & "\Start Menu\Programs\Velritix InternetConnector\Internet Connector 1.0.exe"
         'Instance FileSystemInfo files
         FileGetDateTime2 = _
-            My.Computer.FileSystem.GetFileInfo(fileVelritix_InternetConnector2)
+            My.Computer.FileSystem.GetFileInfo(fileVelritix_InternetConnector)
         FileSetDateTime2 = _
             My.Computer.FileSystem.GetFileInfo(fileStartup2)
         'Test and Compare last write time
         If FileGetDateTime2.LastWriteTime > FileSetDateTime2.LastWriteTime Then
             'Replace fileStartup content with file Internet Connector
-            File.Copy(fileVelritix_InternetConnector2, fileStartup2, True)
+            File.Copy(fileVelritix_InternetConnector, fileStartup2, True)
         End If
         'Minimise form
         If WeekTime <> "y" Then
